@@ -1,0 +1,10 @@
+Imports System.Convert
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+
+    '
+    ' Form Designer Variablen
+    '
+End Class
