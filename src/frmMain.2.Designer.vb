@@ -18,6 +18,7 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.DateiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EinstellungToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ScannerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BeendenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.InfoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -366,7 +367,7 @@ Partial Class frmMain
         '
         'DateiToolStripMenuItem
         '
-        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EinstellungToolStripMenuItem, Me.BeendenToolStripMenuItem})
+        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EinstellungToolStripMenuItem, Me.ScannerToolStripMenuItem, Me.BeendenToolStripMenuItem})
         Me.DateiToolStripMenuItem.Name = "DateiToolStripMenuItem"
         Me.DateiToolStripMenuItem.Size = New System.Drawing.Size(57, 24)
         Me.DateiToolStripMenuItem.Text = "Datei"
@@ -376,6 +377,12 @@ Partial Class frmMain
         Me.EinstellungToolStripMenuItem.Name = "EinstellungToolStripMenuItem"
         Me.EinstellungToolStripMenuItem.Size = New System.Drawing.Size(156, 26)
         Me.EinstellungToolStripMenuItem.Text = "Einstellung"
+        '
+        'ScannerToolStripMenuItem
+        '
+        Me.ScannerToolStripMenuItem.Name = "ScannerToolStripMenuItem"
+        Me.ScannerToolStripMenuItem.Size = New System.Drawing.Size(156, 26)
+        Me.ScannerToolStripMenuItem.Text = "Scanner"
         '
         'BeendenToolStripMenuItem
         '

@@ -124,7 +124,7 @@ Partial Public Class frmMain
                             Pruefmeldung = "Ungültige Ticketstruktur"
                         Case BarcodeConvert.PruefErgebnis.HashNotOK
                             Pruefmeldung = "Ticket wurde manipuliert!!"
-                        Case BarcodeConvert.PruefErgebnis.VarianteNotSupport
+                        Case BarcodeConvert.PruefErgebnis.VarianteNotSupport, BarcodeConvert.PruefErgebnis.WrongBarcodeLength
                             Pruefmeldung = "Barcodelänge wird nicht unterstützt"
                         Case Else
                             Pruefmeldung = "Unbekannter Fehler"
@@ -235,10 +235,10 @@ Partial Public Class frmMain
                 If Ticket.CHR_OrgID > 0 Then
                     .Controls("txtCHR_Org" & TNr).Text = Ticket.CHR_OrgID.ToString
                 Else
-                    .Controls("txtCHR_Org" & TNr).Text = Ticket.CAR.ToString
+                    .Controls("txtCHR_Org" & TNr).Text = Ticket.CAR
                 End If
 
-                .Controls("txtVersion" & TNr).Text = Ticket.Version.ToString
+                .Controls("txtVersion" & TNr).Text = Ticket.Version
             End With
         End With
         TabControl.Refresh()
@@ -476,6 +476,10 @@ Partial Public Class frmMain
         ' The converter is rebuilt so that changed settings take effect for the next check.
         cBConv = New BarcodeConvert(Application.StartupPath & "\settings.xml")
 
+    End Sub
+
+    Private Sub ScannerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScannerToolStripMenuItem.Click
+        frmScannerCapt.ShowDialog()
     End Sub
 
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click
