@@ -239,13 +239,13 @@ ErrorHandler:
             Sekunden = Datum.Second
         End If
         ' Packs 7 bits of year offset, 4 of month, 5 of day, 5 of hour, 6 of minute and 5 of
-        ' seconds into 32 bits, which is 8 hex digits. Format$ reads each binary string as a
-        ' number and pads it with leading zeros to its field width. Offset 34, month 3, day 15,
-        ' hour 10, minute 30 and seconds 20 give "446F53D4".
-        Return setBase(Format$(setBase(Str(Jahr), "bin", "dec"), Zeichen(7, AscW("0"))) & Format$(setBase(Str(Monat), "bin", "dec"), Zeichen(4, AscW("0"))) &
-                               Format$(setBase(Str(Tag), "bin", "dec"), Zeichen(5, AscW("0"))) &
-                               Format$(setBase(Str(Stunde), "bin", "dec"), Zeichen(5, AscW("0"))) & Format$(setBase(Str(Minute), "bin", "dec"), Zeichen(6, AscW("0"))) &
-                               Format$(setBase(Str(Sekunden), "bin", "dec"), Zeichen(5, AscW("0"))), "hex", "bin")
+        ' half seconds into 32 bits, which is 8 hex digits. Val reads each binary string as a
+        ' number, and Format$ pads it with leading zeros to its field width. Offset 34, month 3,
+        ' day 15, hour 10, minute 30 and seconds 20 give "446F53CA".
+        Return setBase(Format$(Val(setBase(Str(Jahr), "bin", "dec")), Zeichen(7, AscW("0"))) & Format$(Val(setBase(Str(Monat), "bin", "dec")), Zeichen(4, AscW("0"))) &
+                               Format$(Val(setBase(Str(Tag), "bin", "dec")), Zeichen(5, AscW("0"))) &
+                               Format$(Val(setBase(Str(Stunde), "bin", "dec")), Zeichen(5, AscW("0"))) & Format$(Val(setBase(Str(Minute), "bin", "dec")), Zeichen(6, AscW("0"))) &
+                               Format$(Val(setBase(Str(Sekunden \ 2), "bin", "dec")), Zeichen(5, AscW("0"))), "hex", "bin")
     End Function
 
     Function Compact2Datum(Str As String) As DateTime
@@ -258,7 +258,7 @@ ErrorHandler:
         Dim Tag As Integer = setBase(Mid(Daten, 12, 5), "dec", "bin")
         Dim Stunde As Integer = setBase(Mid(Daten, 17, 5), "dec", "bin")
         Dim Minute As Integer = setBase(Mid(Daten, 22, 6), "dec", "bin")
-        Dim Sekunden As Integer = setBase(Mid(Daten, 28, 5), "dec", "bin")
+        Dim Sekunden As Integer = setBase(Mid(Daten, 28, 5), "dec", "bin") * 2
         Return CDate(Jahr & "." & Monat & "." & Tag & " " & Stunde & ":" & Minute & ":" & Sekunden)
 
     End Function
