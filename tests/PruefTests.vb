@@ -1,0 +1,117 @@
+''' <summary>The main job: a scan file checked through the main window.</summary>
+Public Class PruefTests
+
+    Private Shared Function Text(f As Form, Name As String) As String
+        Return Bediener.Feld(Of TextBox)(f, Name).Text
+    End Function
+
+    <Fact>
+    Public Sub EinTicketWirdAuthorisiertUndAngezeigt()
+        Dim u As New Umgebung
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Barcode(New Ticket))
+                            Assert.Empty(b.Meldungen)
+                            Assert.Equal("Ticket #1", Bediener.Feld(Of TabControl)(f, "TabControl").TabPages(0).Text)
+                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
+                            Assert.Equal(Color.Green, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
+                            Assert.Equal("4711", Text(f, "txtInstanzNr1"))
+                            Assert.Equal("57", Text(f, "txtOrgId1"))
+                            Assert.Equal("102", Text(f, "txtPvID1"))
+                            Assert.Equal(Ticket.GueltigAb.ToString, Text(f, "txtGueltiAb1"))
+                            Assert.Equal(Ticket.GueltigBis.ToString, Text(f, "txtGueltigBis1"))
+                            Assert.Equal("Mustermann Max", Text(f, "txtName1").Trim())
+                            Assert.Equal("12,50 EUR", Text(f, "txtPreis1"))
+                            Assert.Equal("männlich", Text(f, "txtGeschlecht1"))
+                            Assert.Equal("3/815/57", Text(f, "txtTerminalID1"))
+                            Assert.Equal("123456", Text(f, "txtSAMId1"))
+                            Assert.Equal("0110", Text(f, "txtVersion1"))
+                            Assert.Equal("4445564456110406", Text(f, "txtCHR_Org1"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContainerMitDreiTicketsZeigtDreiTabs()
+        Dim u As New Umgebung
+        Dim tickets = Enumerable.Range(1, 3).Select(Function(i) New Ticket With {.Instanz = i, .Name = "Fahrgast " & i}).ToList()
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Container(tickets))
+                            Dim tabs = Bediener.Feld(Of TabControl)(f, "TabControl")
+                            Assert.Equal({"Ticket #1", "Ticket #2", "Ticket #3"}, tabs.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text))
+                            For i = 1 To 3
+                                Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung" & i))
+                                Assert.Equal(i.ToString, Text(f, "txtInstanzNr" & i))
+                                Assert.Equal("Fahrgast " & i, Text(f, "txtName" & i).Trim())
+                            Next
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContainerMitSechsTicketsZeigtFuenfUndMeldetDasSechste()
+        Dim u As New Umgebung
+        Dim tickets = Enumerable.Range(1, 6).Select(Function(i) New Ticket With {.Instanz = i}).ToList()
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Container(tickets))
+                            Assert.Equal(5, Bediener.Feld(Of TabControl)(f, "TabControl").TabPages.Count)
+                            Assert.Equal("5", Text(f, "txtInstanzNr5"))
+                            Assert.Equal({"MoveTicketdaten: Mehr als 5 Tickets in einem Barcode können nicht dargestellt werden"}, b.Meldungen)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FehlerhafteBarcodesWerdenRotAbgewiesen()
+        Dim u As New Umgebung
+        Dim manipuliert = Barcode(New Ticket)
+        manipuliert(140) = manipuliert(140) Xor &H1
+        Dim fremd = Barcode(New Ticket, Car:=New Byte() {&H44, &H45, &H56, &H44, &H56, &H99, &H4, &H6})
+        Dim kurz = Barcode(New Ticket).Take(300).ToArray()
+        Bediener.Ablauf(Sub(b)
+                            For Each fall In {Tuple.Create(manipuliert, "Ticket wurde manipuliert!!"),
+                                              Tuple.Create(fremd, "PublicKey nicht gefunden"),
+                                              Tuple.Create(kurz, "Barcodelänge wird nicht unterstützt")}
+                                Dim f = u.Pruefen(b, fall.Item1)
+                                Assert.Equal(fall.Item2, Text(f, "txtBemerkung1"))
+                                Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
+                                Assert.Equal("", Text(f, "txtName1"))
+                            Next
+                            Assert.Empty(b.Meldungen)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TlvTicketNimmtDieFelderAusDenUntertags()
+        Dim u As New Umgebung
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Barcode(New Ticket With {.Tlv = True, .Preis = 990}))
+                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
+                            Assert.Equal("9,90 EUR", Text(f, "txtPreis1"))
+                            Assert.Equal("Typ: 3 Anz.: 2", Text(f, "txtMitnahme11"))
+                            Assert.Equal("Mustermann Max", Text(f, "txtName1"))
+                            Assert.Equal(#7/14/1985#.ToString, Text(f, "txtGebdat1"))
+                            Assert.Equal("weiblich", Text(f, "txtGeschlecht1"))
+                            Assert.Equal("A_12..3", Text(f, "txtKontrollMedium1"))
+                            Assert.Equal("01-57/1000,2000", Text(f, "txtStartOrtID1"))
+                            Assert.Equal("123456", Text(f, "txtSAMId1"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SubCaMitUnsigniertemKopfZertifiziertAuch()
+        Dim u As New Umgebung
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Barcode(New Ticket, SubKeyB, CarB))
+                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
+                            Assert.Equal("4445564456120406", Text(f, "txtCHR_Org1"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AbgelaufenesRootZertifikatLaesstKeinTicketDurch()
+        Dim u As New Umgebung(RootAblauf:=Date.Today.AddDays(-1))
+        Bediener.Ablauf(Sub(b)
+                            Dim f = u.Pruefen(b, Barcode(New Ticket))
+                            Assert.Equal("Bar2Convert: Root-Zertifikat ist am " & Date.Today.AddDays(-1).ToString & " abgelaufen!!", b.Meldungen.Single())
+                            Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
+                            Assert.Equal("", Text(f, "txtName1"))
+                        End Sub)
+    End Sub
+End Class
