@@ -15,6 +15,8 @@ Public Class Bediener
     Public ReadOnly Meldungen As New List(Of String)
 
     Private ReadOnly Schritte As New Queue(Of Tuple(Of String, Action(Of Form)))
+    ''' <summary>Every window seen, disposed at the end on this thread rather than by the finalizer.</summary>
+    Private ReadOnly Gesehen As New HashSet(Of Form)
     Private Fehler As ExceptionDispatchInfo
     Private WithEvents Takt As New Windows.Forms.Timer With {.Interval = 50}
 
@@ -49,6 +51,7 @@ Public Class Bediener
 
     Private Sub Takt_Tick(sender As Object, e As EventArgs) Handles Takt.Tick
         Dim offen = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        Gesehen.UnionWith(offen)
         For Each f In offen
             If f.GetType().Name = "MessageBoxForm" Then
                 Meldungen.Add(f.Text & ": " & f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
@@ -83,15 +86,17 @@ Public Class Bediener
         Return CType(f.Controls.Find(Name, True).Single(), T)
     End Function
 
-    ''' <summary>The menu item of that name anywhere in the form's menus.</summary>
-    Public Shared Function Menue(f As Form, Name As String) As ToolStripItem
-        Return Feld(Of MenuStrip)(f, "MenuStrip1").Items.Find(Name, True).Single()
+    ''' <summary>The menu item of that name in the form's menu bar or its drop-downs.</summary>
+    Public Shared Function Menue(f As Form, Name As String) As ToolStripMenuItem
+        Dim leiste = Feld(Of MenuStrip)(f, "MenuStrip1").Items.Cast(Of ToolStripMenuItem)().ToList()
+        Return leiste.Concat(leiste.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripMenuItem)())).Single(Function(m) m.Name = Name)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Takt.Stop()
-        For Each offen In Application.OpenForms.Cast(Of Form)().ToList()
-            offen.Close()
+        Gesehen.UnionWith(Application.OpenForms.Cast(Of Form)())
+        For Each f In Gesehen
+            f.Dispose()
         Next
     End Sub
 End Class
