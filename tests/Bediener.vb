@@ -86,6 +86,11 @@ Public Class Bediener
         Return CType(f.Controls.Find(Name, True).Single(), T)
     End Function
 
+    ''' <summary>The text of the text box of that name anywhere on the form.</summary>
+    Public Shared Function Text(f As Form, Name As String) As String
+        Return Feld(Of TextBox)(f, Name).Text
+    End Function
+
     ''' <summary>The menu item of that name in the form's menu bar or its drop-downs.</summary>
     Public Shared Function Menue(f As Form, Name As String) As ToolStripMenuItem
         Dim leiste = Feld(Of MenuStrip)(f, "MenuStrip1").Items.Cast(Of ToolStripMenuItem)().ToList()

@@ -8,10 +8,6 @@ Public Class EingabeTests
         Return Signiert(New Ticket With {.Laenge = 121}.Daten()).Concat(New Byte() {&H5F, &H20, 12}).Concat(Uid).ToArray()
     End Function
 
-    Private Shared Function Text(f As Form, Name As String) As String
-        Return Bediener.Feld(Of TextBox)(f, Name).Text
-    End Function
-
     <Fact>
     Public Sub HexTextWirdUebernommenUndGeprueft()
         Dim u As New Umgebung
@@ -29,9 +25,9 @@ Public Class EingabeTests
                             Bediener.Feld(Of CheckBox)(f, "chkAscii").Checked = True
                             Assert.True(Bediener.Feld(Of Button)(f, "btnCheck").Enabled)
                             Bediener.Feld(Of Button)(f, "btnCheck").PerformClick()
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
-                            Assert.Equal("815", Text(f, "txtInstanzNr1"))
-                            Assert.Equal("12,50 EUR", Text(f, "txtPreis1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
+                            Assert.Equal("815", Bediener.Text(f, "txtInstanzNr1"))
+                            Assert.Equal("12,50 EUR", Bediener.Text(f, "txtPreis1"))
                             Assert.Empty(b.Meldungen)
                         End Sub)
     End Sub
@@ -60,9 +56,9 @@ Public Class EingabeTests
         File.WriteAllText(u.Zert & BitConverter.ToString(Uid).Replace("-", "") & ".key", Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(xml)))
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Handybarcode())
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
-                            Assert.Equal("57", Text(f, "txtCHR_Org1"))
-                            Assert.Equal("4711", Text(f, "txtInstanzNr1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
+                            Assert.Equal("57", Bediener.Text(f, "txtCHR_Org1"))
+                            Assert.Equal("4711", Bediener.Text(f, "txtInstanzNr1"))
                         End Sub)
     End Sub
 
@@ -71,7 +67,7 @@ Public Class EingabeTests
         Dim u As New Umgebung
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Handybarcode())
-                            Assert.Equal("Exception aufgetreten", Text(f, "txtBemerkung1"))
+                            Assert.Equal("Exception aufgetreten", Bediener.Text(f, "txtBemerkung1"))
                             Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
                             Assert.Contains(".key", b.Meldungen.Single())
                             Assert.StartsWith("Exception: ", b.Meldungen.Single())
@@ -85,8 +81,8 @@ Public Class EingabeTests
         File.WriteAllBytes(u.Zert & "ZSAM-00057-" & BitConverter.ToString(Uid, 2).Replace("-", "") & ".cv", Zertifikat(SubKeyA))
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Handybarcode())
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
-                            Assert.Equal("4445564456110406", Text(f, "txtCHR_Org1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
+                            Assert.Equal("4445564456110406", Bediener.Text(f, "txtCHR_Org1"))
                         End Sub)
     End Sub
 End Class

@@ -3,26 +3,15 @@ Imports System.Xml
 ''' <summary>Logs, ticket XML and the control report written after a ticket passed.</summary>
 Public Class ProtokollTests
 
-    Private Shared Function Pruefen(u As Umgebung, b As Bediener, Log As String) As frmMain
-        Dim f As New frmMain
-        f.Show()
-        Bediener.Feld(Of CheckBox)(f, "chkBinLog").Checked = Log.Contains("bin")
-        Bediener.Feld(Of CheckBox)(f, "chkHexLog").Checked = Log.Contains("hex")
-        Bediener.Feld(Of TextBox)(f, "txtDateiname").Text = u.Scan(Barcode(New Ticket))
-        Bediener.Feld(Of Button)(f, "btnCheck").Enabled = True
-        Bediener.Feld(Of Button)(f, "btnCheck").PerformClick()
-        Return f
-    End Function
-
     <Fact>
     Public Sub BinLogTextLogUndTicketXml()
         Dim u As New Umgebung
         Dim daten = New Ticket().Daten()
         Dim log = u.Prot & "HandyVDV_4711.log"
         Bediener.Ablauf(Sub(b)
-                            Pruefen(u, b, "bin")
+                            u.Pruefen(b, Barcode(New Ticket), "bin")
                             Assert.Equal(daten, File.ReadAllBytes(log))
-                            Pruefen(u, b, "hex")
+                            u.Pruefen(b, Barcode(New Ticket), "hex")
                             Assert.Equal(BitConverter.ToString(daten).Replace("-", ""), File.ReadAllText(log))
                             Assert.Empty(b.Meldungen)
                         End Sub)
@@ -36,7 +25,7 @@ Public Class ProtokollTests
     Public Sub BeideLogsAngekreuztPrueftNichts()
         Dim u As New Umgebung
         Bediener.Ablauf(Sub(b)
-                            Dim f = Pruefen(u, b, "bin hex")
+                            Dim f = u.Pruefen(b, Barcode(New Ticket), "bin hex")
                             Assert.Equal({"Fehler: Bitte wählen Sie nur einen Log-Parameter aus!"}, b.Meldungen)
                             Assert.Equal("", Bediener.Feld(Of TextBox)(f, "txtBemerkung1").Text)
                         End Sub)
@@ -48,7 +37,7 @@ Public Class ProtokollTests
         Dim u As New Umgebung(Kontrollnachweis:=True)
         Dim vorher = Date.Now.AddSeconds(-2)
         Bediener.Ablauf(Sub(b)
-                            Pruefen(u, b, "")
+                            u.Pruefen(b, Barcode(New Ticket))
                             Assert.Empty(b.Meldungen)
                         End Sub)
         Dim nachher = Date.Now
@@ -69,7 +58,7 @@ Public Class ProtokollTests
     <Fact>
     Public Sub OhneKontrollnachweisKeinBericht()
         Dim u As New Umgebung(Kontrollnachweis:=False)
-        Bediener.Ablauf(Sub(b) Pruefen(u, b, ""))
+        Bediener.Ablauf(Sub(b) u.Pruefen(b, Barcode(New Ticket)))
         Assert.Equal({u.Prot & "Ticket_4711.xml"}, Directory.GetFiles(u.Prot))
     End Sub
 End Class

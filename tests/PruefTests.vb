@@ -1,10 +1,6 @@
 ''' <summary>The main job: a scan file checked through the main window.</summary>
 Public Class PruefTests
 
-    Private Shared Function Text(f As Form, Name As String) As String
-        Return Bediener.Feld(Of TextBox)(f, Name).Text
-    End Function
-
     <Fact>
     Public Sub EinTicketWirdAuthorisiertUndAngezeigt()
         Dim u As New Umgebung
@@ -12,20 +8,20 @@ Public Class PruefTests
                             Dim f = u.Pruefen(b, Barcode(New Ticket))
                             Assert.Empty(b.Meldungen)
                             Assert.Equal("Ticket #1", Bediener.Feld(Of TabControl)(f, "TabControl").TabPages(0).Text)
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
                             Assert.Equal(Color.Green, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
-                            Assert.Equal("4711", Text(f, "txtInstanzNr1"))
-                            Assert.Equal("57", Text(f, "txtOrgId1"))
-                            Assert.Equal("102", Text(f, "txtPvID1"))
-                            Assert.Equal(Ticket.GueltigAb.ToString, Text(f, "txtGueltiAb1"))
-                            Assert.Equal(Ticket.GueltigBis.ToString, Text(f, "txtGueltigBis1"))
-                            Assert.Equal("Mustermann Max", Text(f, "txtName1").Trim())
-                            Assert.Equal("12,50 EUR", Text(f, "txtPreis1"))
-                            Assert.Equal("männlich", Text(f, "txtGeschlecht1"))
-                            Assert.Equal("3/815/57", Text(f, "txtTerminalID1"))
-                            Assert.Equal("123456", Text(f, "txtSAMId1"))
-                            Assert.Equal("0110", Text(f, "txtVersion1"))
-                            Assert.Equal("4445564456110406", Text(f, "txtCHR_Org1"))
+                            Assert.Equal("4711", Bediener.Text(f, "txtInstanzNr1"))
+                            Assert.Equal("57", Bediener.Text(f, "txtOrgId1"))
+                            Assert.Equal("102", Bediener.Text(f, "txtPvID1"))
+                            Assert.Equal(Ticket.GueltigAb.ToString, Bediener.Text(f, "txtGueltiAb1"))
+                            Assert.Equal(Ticket.GueltigBis.ToString, Bediener.Text(f, "txtGueltigBis1"))
+                            Assert.Equal("Mustermann Max", Bediener.Text(f, "txtName1").Trim())
+                            Assert.Equal("12,50 EUR", Bediener.Text(f, "txtPreis1"))
+                            Assert.Equal("männlich", Bediener.Text(f, "txtGeschlecht1"))
+                            Assert.Equal("3/815/57", Bediener.Text(f, "txtTerminalID1"))
+                            Assert.Equal("123456", Bediener.Text(f, "txtSAMId1"))
+                            Assert.Equal("0110", Bediener.Text(f, "txtVersion1"))
+                            Assert.Equal("4445564456110406", Bediener.Text(f, "txtCHR_Org1"))
                         End Sub)
     End Sub
 
@@ -38,9 +34,9 @@ Public Class PruefTests
                             Dim tabs = Bediener.Feld(Of TabControl)(f, "TabControl")
                             Assert.Equal({"Ticket #1", "Ticket #2", "Ticket #3"}, tabs.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text))
                             For i = 1 To 3
-                                Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung" & i))
-                                Assert.Equal(i.ToString, Text(f, "txtInstanzNr" & i))
-                                Assert.Equal("Fahrgast " & i, Text(f, "txtName" & i).Trim())
+                                Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung" & i))
+                                Assert.Equal(i.ToString, Bediener.Text(f, "txtInstanzNr" & i))
+                                Assert.Equal("Fahrgast " & i, Bediener.Text(f, "txtName" & i).Trim())
                             Next
                         End Sub)
     End Sub
@@ -52,7 +48,7 @@ Public Class PruefTests
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Container(tickets))
                             Assert.Equal(5, Bediener.Feld(Of TabControl)(f, "TabControl").TabPages.Count)
-                            Assert.Equal("5", Text(f, "txtInstanzNr5"))
+                            Assert.Equal("5", Bediener.Text(f, "txtInstanzNr5"))
                             Assert.Equal({"MoveTicketdaten: Mehr als 5 Tickets in einem Barcode können nicht dargestellt werden"}, b.Meldungen)
                         End Sub)
     End Sub
@@ -69,9 +65,9 @@ Public Class PruefTests
                                               Tuple.Create(fremd, "PublicKey nicht gefunden"),
                                               Tuple.Create(kurz, "Barcodelänge wird nicht unterstützt")}
                                 Dim f = u.Pruefen(b, fall.Item1)
-                                Assert.Equal(fall.Item2, Text(f, "txtBemerkung1"))
+                                Assert.Equal(fall.Item2, Bediener.Text(f, "txtBemerkung1"))
                                 Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
-                                Assert.Equal("", Text(f, "txtName1"))
+                                Assert.Equal("", Bediener.Text(f, "txtName1"))
                             Next
                             Assert.Empty(b.Meldungen)
                         End Sub)
@@ -82,15 +78,15 @@ Public Class PruefTests
         Dim u As New Umgebung
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Barcode(New Ticket With {.Tlv = True, .Preis = 990}))
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
-                            Assert.Equal("9,90 EUR", Text(f, "txtPreis1"))
-                            Assert.Equal("Typ: 3 Anz.: 2", Text(f, "txtMitnahme11"))
-                            Assert.Equal("Mustermann Max", Text(f, "txtName1"))
-                            Assert.Equal(#7/14/1985#.ToString, Text(f, "txtGebdat1"))
-                            Assert.Equal("weiblich", Text(f, "txtGeschlecht1"))
-                            Assert.Equal("A_12..3", Text(f, "txtKontrollMedium1"))
-                            Assert.Equal("01-57/1000,2000", Text(f, "txtStartOrtID1"))
-                            Assert.Equal("123456", Text(f, "txtSAMId1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
+                            Assert.Equal("9,90 EUR", Bediener.Text(f, "txtPreis1"))
+                            Assert.Equal("Typ: 3 Anz.: 2", Bediener.Text(f, "txtMitnahme11"))
+                            Assert.Equal("Mustermann Max", Bediener.Text(f, "txtName1"))
+                            Assert.Equal(#7/14/1985#.ToString, Bediener.Text(f, "txtGebdat1"))
+                            Assert.Equal("weiblich", Bediener.Text(f, "txtGeschlecht1"))
+                            Assert.Equal("A_12..3", Bediener.Text(f, "txtKontrollMedium1"))
+                            Assert.Equal("01-57/1000,2000", Bediener.Text(f, "txtStartOrtID1"))
+                            Assert.Equal("123456", Bediener.Text(f, "txtSAMId1"))
                         End Sub)
     End Sub
 
@@ -99,8 +95,8 @@ Public Class PruefTests
         Dim u As New Umgebung
         Bediener.Ablauf(Sub(b)
                             Dim f = u.Pruefen(b, Barcode(New Ticket, SubKeyB, CarB))
-                            Assert.Equal("Ticket authorisiert", Text(f, "txtBemerkung1"))
-                            Assert.Equal("4445564456120406", Text(f, "txtCHR_Org1"))
+                            Assert.Equal("Ticket authorisiert", Bediener.Text(f, "txtBemerkung1"))
+                            Assert.Equal("4445564456120406", Bediener.Text(f, "txtCHR_Org1"))
                         End Sub)
     End Sub
 
@@ -111,7 +107,7 @@ Public Class PruefTests
                             Dim f = u.Pruefen(b, Barcode(New Ticket))
                             Assert.Equal("Bar2Convert: Root-Zertifikat ist am " & Date.Today.AddDays(-1).ToString & " abgelaufen!!", b.Meldungen.Single())
                             Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
-                            Assert.Equal("", Text(f, "txtName1"))
+                            Assert.Equal("", Bediener.Text(f, "txtName1"))
                         End Sub)
     End Sub
 End Class
