@@ -210,6 +210,7 @@ Public Class BarcodeConvert
         Dim SubCA As strctSubCA = New strctSubCA
 
         sFehlertext = ""
+        EFS = New sEFS
 
         ' When certificate loading failed, this returns without setting ergebnis, so Pruefung
         ' keeps the previous call's value.
@@ -453,7 +454,6 @@ Public Class BarcodeConvert
             End If
 
             Dim Pointer As Integer = 0
-            EFS = New sEFS
             ' Fixed header: 4 instance, 2 KVP, 2 service, 2 Pv, 4 valid-from, 4 valid-to, 1
             ' tag, 1 length, 1 payment code, which is 21 bytes in all.
             EFS.berInstancenr = setBase(String2Hex(TextString.Substring(Pointer, 4)), "dec", "hex")                   'BER-Instanz Nummer

@@ -56,18 +56,24 @@ Public Class PruefTests
     <Fact>
     Public Sub FehlerhafteBarcodesWerdenRotAbgewiesen()
         Dim u As New Umgebung
-        Dim manipuliert = Barcode(New Ticket)
+        Dim gueltig = Barcode(New Ticket)
+        Dim manipuliert = gueltig.ToArray()
         manipuliert(140) = manipuliert(140) Xor &H1
         Dim fremd = Barcode(New Ticket, Car:=New Byte() {&H44, &H45, &H56, &H44, &H56, &H99, &H4, &H6})
         Dim kurz = Barcode(New Ticket).Take(300).ToArray()
         Bediener.Ablauf(Sub(b)
+                            ' Each rejected barcode is checked in the window that has just shown a valid ticket.
+                            Dim f As frmMain = Nothing
                             For Each fall In {Tuple.Create(manipuliert, "Ticket wurde manipuliert!!"),
                                               Tuple.Create(fremd, "PublicKey nicht gefunden"),
                                               Tuple.Create(kurz, "Barcodelänge wird nicht unterstützt")}
-                                Dim f = u.Pruefen(b, fall.Item1)
+                                f = u.Pruefen(b, gueltig, Fenster:=f)
+                                Assert.Equal("4711", Bediener.Text(f, "txtInstanzNr1"))
+                                u.Pruefen(b, fall.Item1, Fenster:=f)
                                 Assert.Equal(fall.Item2, Bediener.Text(f, "txtBemerkung1"))
                                 Assert.Equal(Color.Red, Bediener.Feld(Of TextBox)(f, "txtBemerkung1").ForeColor)
                                 Assert.Equal("", Bediener.Text(f, "txtName1"))
+                                Assert.Equal("0", Bediener.Text(f, "txtInstanzNr1"))
                             Next
                             Assert.Empty(b.Meldungen)
                         End Sub)

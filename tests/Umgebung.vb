@@ -32,11 +32,11 @@ Public Class Umgebung
     End Function
 
     ''' <summary>
-    ''' Shows a new main window, ticks the log boxes that Log names ("bin", "hex"), checks the
-    ''' scan file as btnOpen and Check do, and returns the window.
+    ''' Shows a new main window (or Fenster, one already open), ticks the log boxes that Log names
+    ''' ("bin", "hex"), checks the scan file as btnOpen and Check do, and returns the window.
     ''' </summary>
-    Public Function Pruefen(b As Bediener, Daten() As Byte, Optional Log As String = "") As frmMain
-        Dim f As New frmMain
+    Public Function Pruefen(b As Bediener, Daten() As Byte, Optional Log As String = "", Optional Fenster As frmMain = Nothing) As frmMain
+        Dim f = If(Fenster, New frmMain)
         f.Show()
         Bediener.Feld(Of CheckBox)(f, "chkBinLog").Checked = Log.Contains("bin")
         Bediener.Feld(Of CheckBox)(f, "chkHexLog").Checked = Log.Contains("hex")
