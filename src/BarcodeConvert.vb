@@ -351,17 +351,34 @@ Public Class BarcodeConvert
 
                         ' The recovered block holds 128 modulus bytes at 40–167 and three
                         ' exponent bytes at 168–170. The fourth exponent byte is the last,
-                        ' unsigned byte (199) of the certificate body.
+                        ' unsigned byte (199) of the certificate body. The block's last 21 bytes
+                        ' are the SHA-1 of its data from offset 1 followed by that byte, and 0xBC.
                         Array.Copy(KeyIso, 40, baModulus, 0, baModulus.Length)
                         Array.Copy(KeyIso, 168, baExponent, 0, 3)
 
                         Array.Copy(baTextDaten, 199, baExponent, 3, 1)
+
+                        Dim baZertSigned(KeyIso.Length - 22) As Byte
+                        Array.Copy(KeyIso, 1, baZertSigned, 0, KeyIso.Length - 22)
+                        baZertSigned(KeyIso.Length - 22) = baTextDaten(199)
+                        Dim baZertHash(19) As Byte
+                        Array.Copy(KeyIso, KeyIso.Length - 21, baZertHash, 0, 20)
+                        If IstGleich(New SHA1Managed().ComputeHash(baZertSigned), baZertHash) = False Then
+                            ergebnis = PruefErgebnis.HashNotOK
+                            Return False
+                        End If
 
                         ' Each byte's hex digits become two date digits, for example bytes 20
                         ' 25 12 31 give "2025.12.31". The string is converted to Date under
                         ' the current culture.
                         Dim GueltigBis As Date = FillHex(Hex(KeyIso(29))) & FillHex(Hex(KeyIso(30))) & "." _
                                                   & FillHex(Hex(KeyIso(31))) & "." & FillHex(Hex(KeyIso(32)))
+                        ' As with the root, the certificate and its sub-CA count as expired from
+                        ' the start of their stated date.
+                        If GueltigBis < Now Or SubCA.Datum < Now Then
+                            ergebnis = PruefErgebnis.SigNotOk
+                            Return False
+                        End If
                     Else
                         ergebnis = PruefErgebnis.WrongCATag
                         Return False

@@ -61,10 +61,19 @@ Public Class PruefTests
         manipuliert(140) = manipuliert(140) Xor &H1
         Dim fremd = Barcode(New Ticket, Car:=New Byte() {&H44, &H45, &H56, &H44, &H56, &H99, &H4, &H6})
         Dim kurz = Barcode(New Ticket).Take(300).ToArray()
+        ' The last byte of the certificate is unsigned, but its hash stands in the signed part.
+        Dim zertifikatGeaendert = gueltig.ToArray()
+        zertifikatGeaendert(gueltig.Length - 11) = zertifikatGeaendert(gueltig.Length - 11) Xor &H1
+        Dim zertifikatAbgelaufen = Barcode(New Ticket, Ablauf:=Date.Today.AddDays(-1))
+        SchreibeSubCaPlain(u.Zert, "CA-B-iso9796.cv", CarB, SubKeyB, Date.Today.AddDays(-1))
+        Dim subCaAbgelaufen = Barcode(New Ticket, SubKeyB, CarB)
         Bediener.Ablauf(Sub(b)
                             ' Each rejected barcode is checked in the window that has just shown a valid ticket.
                             Dim f As frmMain = Nothing
                             For Each fall In {Tuple.Create(manipuliert, "Ticket wurde manipuliert!!"),
+                                              Tuple.Create(zertifikatGeaendert, "Ticket wurde manipuliert!!"),
+                                              Tuple.Create(zertifikatAbgelaufen, "Signatur Fehlgeschlagen!"),
+                                              Tuple.Create(subCaAbgelaufen, "Signatur Fehlgeschlagen!"),
                                               Tuple.Create(fremd, "PublicKey nicht gefunden"),
                                               Tuple.Create(kurz, "Barcodelänge wird nicht unterstützt")}
                                 f = u.Pruefen(b, gueltig, Fenster:=f)

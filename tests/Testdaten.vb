@@ -90,22 +90,26 @@ Public Module Testdaten
     End Sub
 
     ''' <summary>Header 7F218201ED5F4E81ED: the key stands plain in the file.</summary>
-    Public Sub SchreibeSubCaPlain(Ordner As String, Name As String, Chr() As Byte, Key As RsaKeyParameters)
+    Public Sub SchreibeSubCaPlain(Ordner As String, Name As String, Chr() As Byte, Key As RsaKeyParameters, Optional Ablauf As Date = Nothing)
         Dim b(245) As Byte
         HexBytes("7F218201ED5F4E81ED").CopyTo(b, 0)
         Chr.CopyTo(b, 22)
-        Bcd(Date.Today.AddYears(5)).CopyTo(b, 37)
+        Bcd(If(Ablauf = Nothing, Date.Today.AddYears(5), Ablauf)).CopyTo(b, 37)
         Modulus(Key).CopyTo(b, 50)
         Exponent.CopyTo(b, 242)
         File.WriteAllBytes(Ordner & Name, b)
     End Sub
 
-    ''' <summary>7F 21, length and the 200-byte body that certifies the ticket key.</summary>
-    Public Function Zertifikat(SubKey As RsaPrivateCrtKeyParameters) As Byte()
+    ''' <summary>
+    ''' 7F 21, length and the 200-byte body that certifies the ticket key. The signed block holds the
+    ''' SHA-1 of its data 1-170 followed by the unsigned last byte of the exponent.
+    ''' </summary>
+    Public Function Zertifikat(SubKey As RsaPrivateCrtKeyParameters, Optional Ablauf As Date = Nothing) As Byte()
         Dim iso = Block(192)
-        Bcd(Date.Today.AddYears(2)).CopyTo(iso, 29)
+        Bcd(If(Ablauf = Nothing, Date.Today.AddYears(2), Ablauf)).CopyTo(iso, 29)
         Modulus(TicketKey).CopyTo(iso, 40)
         Array.Copy(Exponent, 0, iso, 168, 3)
+        SHA1.Create().ComputeHash(iso.Skip(1).Take(170).Concat({Exponent(3)}).ToArray()).CopyTo(iso, 171)
         Dim b(203) As Byte
         HexBytes("7F2181C85F3781C0").CopyTo(b, 0)
         Signieren(SubKey, iso).CopyTo(b, 8)
@@ -126,12 +130,12 @@ Public Module Testdaten
     End Function
 
     ''' <summary>The certificate and 42 08 with the CAR of the sub-CA that signed it.</summary>
-    Public Function Anhang(SubKey As RsaPrivateCrtKeyParameters, Car() As Byte) As Byte()
-        Return Zertifikat(SubKey).Concat(New Byte() {&H42, &H8}).Concat(Car).ToArray()
+    Public Function Anhang(SubKey As RsaPrivateCrtKeyParameters, Car() As Byte, Optional Ablauf As Date = Nothing) As Byte()
+        Return Zertifikat(SubKey, Ablauf).Concat(New Byte() {&H42, &H8}).Concat(Car).ToArray()
     End Function
 
-    Public Function Barcode(t As Ticket, Optional SubKey As RsaPrivateCrtKeyParameters = Nothing, Optional Car() As Byte = Nothing) As Byte()
-        Return Signiert(t.Daten()).Concat(Anhang(If(SubKey, SubKeyA), If(Car, CarA))).ToArray()
+    Public Function Barcode(t As Ticket, Optional SubKey As RsaPrivateCrtKeyParameters = Nothing, Optional Car() As Byte = Nothing, Optional Ablauf As Date = Nothing) As Byte()
+        Return Signiert(t.Daten()).Concat(Anhang(If(SubKey, SubKeyA), If(Car, CarA), Ablauf)).ToArray()
     End Function
 
     ''' <summary>An 0xEF container of several tickets that share one certificate.</summary>
