@@ -959,7 +959,7 @@ Public Class BarcodeConvert
             Dim StrTagLaenge As Integer
             Dim Auswerten As String
             Dim Tag As Byte
-            Do While i < TagLaenge - 1
+            Do While i < TagLaenge + 2
                 StrTagLaenge = Asc(str.Substring(i + 1, 1)) + 2
                 Auswerten = str.Substring(i, StrTagLaenge)
                 Tag = Asc(Auswerten.Substring(0, 1))

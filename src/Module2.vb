@@ -478,14 +478,15 @@ ErrorHandler:
         sdTagDA.Add("Liste-OrgID", tmp_int.ToString)
         Zeiger += 2
         ' The type byte sets the width of each zone number: 3 or 2 bytes, or else the whole list
-        ' is read as one number. Type 01 with length 9 gives two 3-byte zones.
+        ' is read as one number, at least one byte wide so that an empty list gives no zone.
+        ' Type 01 with length 9 gives two 3-byte zones.
         Select Case tmp_type
             Case "01", "05", "09", "0D", "11", "15", "19", "1D", "21", "29"
                 laenge = 3
             Case "04", "08", "0C", "10", "14", "18", "1C", "20", "24", "2C"
                 laenge = 2
             Case Else
-                laenge = anz_raum
+                laenge = Math.Max(anz_raum, 1)
         End Select
 
         Raumnummer = ""

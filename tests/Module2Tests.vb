@@ -48,5 +48,6 @@ Public Class Module2Tests
         Assert.Equal("1000,2000,3", zonen({&HDC, 9, &H4, 0, 57, &H3, &HE8, &H7, &HD0, 0, 3}))
         Assert.Equal("65536", zonen({&HDC, 6, &H2, 0, 57, 1, 0, 0}))
         Assert.Equal("0", zonen({&HDC, 3, &H1, 0, 57}))
+        Assert.Equal("0", zonen({&HDC, 3, &H2, 0, 57}))
     End Sub
 End Class
