@@ -6,6 +6,7 @@ Imports Microsoft.Win32.SafeHandles
 ''' </summary>
 Public Class FileIO
 
+    Public Const GENERIC_READ As Int32 = &H80000000
     Public Const FILE_SHARE_READ As Int32 = &H1
     Public Const OPEN_EXISTING As Int32 = 3
 

@@ -49,7 +49,7 @@ Partial Public Class frmMain
                 Dim n As Integer = 0
                 ' Two hex characters make one byte, e.g. 10 characters give bytes(0) to bytes(4).
                 ' With an odd length, the loop below never reads the trailing single character.
-                ReDim bytes(Barcodedaten.Length / 2 - 1)
+                ReDim bytes(Barcodedaten.Length \ 2 - 1)
 
                 For i As Integer = 0 To Barcodedaten.Length - 2 Step 2
                     If Not Barcodedaten.Substring(i, 2) = vbCrLf Then
@@ -345,6 +345,7 @@ Partial Public Class frmMain
                         FileIO.CancelIo(hidHandle)
                     End If
                 End If
+                hidHandle.Close()
                 ' ************************************************
                 ' Keep looking until we find the device or there are no devices left to examine.
                 ' ************************************************
@@ -364,9 +365,9 @@ Partial Public Class frmMain
             ' Modify the object to represent the permission to be queried.
             fpPermission.AllFiles = FileIOPermissionAccess.Read
 
-            ' The matching device is opened again by path, because the handle from the search loop
-            ' has already been replaced while stepping through the list.
-            hidHandle = FileIO.CreateFile(MyDevicePathName, 0, FileIO.FILE_SHARE_READ, IntPtr.Zero, FileIO.OPEN_EXISTING, 0, 0)
+            ' The matching device is opened again by path and for reading, because each handle from
+            ' the search loop is closed once examined.
+            hidHandle = FileIO.CreateFile(MyDevicePathName, FileIO.GENERIC_READ, FileIO.FILE_SHARE_READ, IntPtr.Zero, FileIO.OPEN_EXISTING, 0, 0)
 
             myFileStream = New FileStream(hidHandle, FileAccess.Read)
 
@@ -375,10 +376,10 @@ Partial Public Class frmMain
             ' Read the reported content from the HID.
 
             mystring = myStreamReader.ReadToEnd()
+            FileIO.CancelIo(hidHandle)
             myStreamReader.Close()
 
             myFileStream.Close()
-            FileIO.CancelIo(hidHandle)
 
         End If
     End Sub
