@@ -105,11 +105,13 @@ Public Class frmScannerCapt
 
         ' Get image from clipboard and convert it into a bitmap
         Dim bit As Bitmap = CType(Clipboard.GetData(DataFormats.Bitmap), Bitmap)
+        ' Without a camera the clipboard holds no image, and nothing is captured.
+        If bit Is Nothing Then Exit Sub
 
         Dim transparent As Color = Color.FromArgb(0)
         Dim clean As New System.Drawing.Bitmap(bit.Width, bit.Height)
-        Dim height As Long = 0
-        Dim width As Long = 0
+        Dim height As Long = bit.Height
+        Dim width As Long = bit.Width
 
         For heightI As Long = 0 To bit.Height - 1
             For widthI As Long = 0 To bit.Width - 1
@@ -118,6 +120,8 @@ Public Class frmScannerCapt
         Next
         ' The folder must already exist, or Save throws.
         clean.Save("c:\temp\barcode.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        clean.Dispose()
+        bit.Dispose()
 
         MsgBox("b=" & height & " w=" & width)
     End Sub
