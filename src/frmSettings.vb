@@ -111,8 +111,8 @@ Public Class frmSettings
 
             Dim rk2 As XmlNode
             ' This selects the root element from the document node. If any element is missing,
-            ' SelectSingleNode returns Nothing and the empty Catch ends the transfer without a
-            ' message, so that field and every later one keep their current values.
+            ' SelectSingleNode returns Nothing and the Catch ends the transfer with a message, so
+            ' that field and every later one keep their current values.
             rk2 = xmlDoc.SelectSingleNode("SETTINGS")
             'VerzZert
             txtVerzZert.Text = rk2.SelectSingleNode("VerzZert").InnerText
@@ -147,6 +147,7 @@ Public Class frmSettings
 
 
         Catch ex As Exception
+            MsgBox(ex.Message & vbCrLf & "Einstellungen nicht vollständig geladen", MsgBoxStyle.Critical, "Settings")
         End Try
     End Sub
 
