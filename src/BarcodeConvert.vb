@@ -200,7 +200,7 @@ Public Class BarcodeConvert
         Dim baTextDaten() As Byte
 
         Dim UID As String
-        Dim KeyVersion As Integer = 0
+        Dim IsoLaenge As Integer = 0
         Dim sTicket As String = ""
         Dim baModulus(127) As Byte
         Dim baExponent(3) As Byte
@@ -343,9 +343,9 @@ Public Class BarcodeConvert
                         ' Byte 3 of the certificate body gives how many bytes from offset 4
                         ' form the block recovered with the sub-CA key. A value above 196
                         ' makes Array.Copy throw, which ends as isErrror.
-                        KeyVersion = baTextDaten(3)
-                        Dim TextIsoWithRand(KeyVersion - 1) As Byte
-                        Array.Copy(baTextDaten, 4, TextIsoWithRand, 0, KeyVersion) ' Textdaten ISO ermitteln
+                        IsoLaenge = baTextDaten(3)
+                        Dim TextIsoWithRand(IsoLaenge - 1) As Byte
+                        Array.Copy(baTextDaten, 4, TextIsoWithRand, 0, IsoLaenge) ' Textdaten ISO ermitteln
 
                         Dim KeyIso As Byte() = SigISO9796(SubCA.Modulus, SubCA.Exponent, TextIsoWithRand)
 
@@ -839,8 +839,8 @@ Public Class BarcodeConvert
 
         dictCert.Clear()
         Try
-            Dim FileRootCA As String = Pfad & "CA-ROOT.cv"
-            Dim fs As FileStream = New FileStream(FileRootCA, FileMode.Open, FileAccess.Read)
+            Dim FileCA As String = Pfad & "CA-ROOT.cv"
+            Dim fs As FileStream = New FileStream(FileCA, FileMode.Open, FileAccess.Read)
             Dim RootCA(fs.Length - 1) As Byte
             fs.Read(RootCA, 0, RootCA.Length)
             fs.Close()
@@ -860,9 +860,9 @@ Public Class BarcodeConvert
                 Exit Function
             End If
 
-            FileRootCA = Dir(Pfad & "*iso9796.cv", FileAttribute.Normal)
-            Do While FileRootCA <> Nothing
-                Dim fs1 As FileStream = New FileStream(Pfad & FileRootCA, FileMode.Open, FileAccess.Read)
+            FileCA = Dir(Pfad & "*iso9796.cv", FileAttribute.Normal)
+            Do While FileCA <> Nothing
+                Dim fs1 As FileStream = New FileStream(Pfad & FileCA, FileMode.Open, FileAccess.Read)
                 Dim Sub_CA(fs1.Length - 1) As Byte
                 fs1.Read(Sub_CA, 0, Sub_CA.Length)
                 fs1.Close()
@@ -897,7 +897,7 @@ Public Class BarcodeConvert
                     hCert.Datum = Datum1
                     hCert.Modulus = baModulus
                     hCert.Exponent = baExponent
-                    hCert.Dateiname = FileRootCA
+                    hCert.Dateiname = FileCA
                     hCert.subChr = subChr
                     ' Dictionary.Add throws on a second file with the same CHR, which fails
                     ' the whole load.
@@ -922,11 +922,11 @@ Public Class BarcodeConvert
                     strc.Datum = Datum2
                     strc.Modulus = baModulus
                     strc.Exponent = baExponent
-                    strc.Dateiname = FileRootCA
+                    strc.Dateiname = FileCA
                     strc.subChr = subChr
                     dictCert.Add(Encoding.Default.GetString(subChr), strc)
                 End If
-                FileRootCA = Dir()
+                FileCA = Dir()
             Loop
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Bar2Convert")
