@@ -93,7 +93,7 @@ Partial Public Class frmMain
 
                 ' Ticket aufbereiten
                 Dim sPos As Integer
-                Dim PruefErgebnis As Color
+                Dim Farbe As Color
                 Dim Pruefmeldung As String
 
 
@@ -105,7 +105,7 @@ Partial Public Class frmMain
                 ' On False, Pruefung tells why the check failed, and the message text is chosen
                 ' from it.
                 If Not cBConv.Convert(BarcodeArray(x).Substring(sPos)) Then
-                    PruefErgebnis = Color.Red
+                    Farbe = Color.Red
                     Select Case cBConv.Pruefung
                         Case BarcodeConvert.PruefErgebnis.BarcodeEmpty
                             Pruefmeldung = "Keine Ticketdaten"
@@ -131,13 +131,13 @@ Partial Public Class frmMain
                     End Select
                 Else
 
-                    PruefErgebnis = Color.Green
+                    Farbe = Color.Green
                     Pruefmeldung = "Ticket authorisiert"
 
                 End If
                 ' This is called for failed tickets too, with the red verdict, so each result
                 ' still lands on the tab matching its position.
-                MoveTicketdaten(cBConv.KA_EFS, x + 1, Pruefmeldung, PruefErgebnis)
+                MoveTicketdaten(cBConv.KA_EFS, x + 1, Pruefmeldung, Farbe)
 
             Next
 
