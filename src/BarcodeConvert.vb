@@ -2,10 +2,7 @@ Imports System.Text
 Imports System.Security.Cryptography
 
 Imports Org.BouncyCastle.Crypto
-Imports Org.BouncyCastle.Crypto.Encodings
 Imports Org.BouncyCastle.Crypto.Engines
-Imports Org.BouncyCastle.Crypto.Digests
-Imports Org.BouncyCastle.Crypto.Signers
 Imports Org.BouncyCastle.Math
 Imports Org.BouncyCastle.Crypto.Parameters
 
@@ -312,10 +309,6 @@ Public Class BarcodeConvert
                             myDoc = myCrypt.OutXML
                         End Using
                         Dim rsa As RSACryptoServiceProvider = New RSACryptoServiceProvider(1024)
-                        Dim baSigWithRand(128) As Byte
-
-                        Dim sha1Key As SHA1Managed = New SHA1Managed
-
                         rsa.FromXmlString(myDoc.InnerXml)
                         Dim key As RSAParameters = rsa.ExportParameters(False)
                         baModulus = key.Modulus
@@ -741,7 +734,7 @@ Public Class BarcodeConvert
         For i As Integer = 0 To b.Length - 1
             s = s & Chr(b(i))
         Next
-        Return s.ToCharArray
+        Return s
     End Function
 
     ''' <summary>
@@ -807,23 +800,17 @@ Public Class BarcodeConvert
     ''' </summary>
     Private Function SigISO9796(ByVal Modulus() As Byte, ByVal Exponent() As Byte, ByVal Signatur() As Byte) As Byte()
         Dim rsa As RsaEngine = New RsaEngine()
-        Dim iso As Iso9796d1Encoding = New Iso9796d1Encoding(rsa)
 
         Dim mod_ As BigInteger = New BigInteger(1, Modulus)
         Dim exp_ As BigInteger = New BigInteger(1, Exponent)
-        Dim ex As CryptographicException = New CryptographicException("ISO9796-2 MessageRecover failed")
 
         Dim kp As RsaKeyParameters = New RsaKeyParameters(False, mod_, exp_)
 
         rsa.Init(False, kp)
 
-        Dim sha1 As Sha1Digest = New Sha1Digest()
-        Dim Iso9796d2 As Iso9796d2Signer = New Iso9796d2Signer(rsa, sha1, True)
-
-        Iso9796d2.Init(False, kp)
         Dim b As Byte() = rsa.ProcessBlock(Signatur, 0, Signatur.Length)
         If b(0) <> &H6A Or b(b.Length - 1) <> &HBC Then
-            Throw ex
+            Throw New CryptographicException("ISO9796-2 MessageRecover failed")
         Else
             Return b
         End If
@@ -846,7 +833,6 @@ Public Class BarcodeConvert
             fs.Close()
             ' The first ten bytes must match the expected root header exactly.
             If String2Hex(Encoding.Default.GetString(RootCA, 0, 10)) <> "7F218202265F4E820125" Then Throw fehler
-            Dim nchar As Integer = RootCA(2) - 128
             Array.Copy(RootCA, 51, RootModulus, 0, RootModulus.Length)
             Array.Copy(RootCA, 51 + RootModulus.Length, RootExponent, 0, 4)
 
@@ -872,8 +858,6 @@ Public Class BarcodeConvert
                 ' This header form is signed by the root. Its 248-byte block at offset 9 is
                 ' recovered with the root key.
                 If CA_Header = "7F218201085F3781F8" Then
-                    nchar = Sub_CA(2) - &H80
-
                     Dim Signatur(247) As Byte
                     Dim baModulus(191) As Byte
                     Dim baExponent(3) As Byte
@@ -906,8 +890,6 @@ Public Class BarcodeConvert
                 ' This header form stores the key unsigned: modulus at 50 (192 bytes),
                 ' exponent at 242, CHR at 22, date at 37–40.
                 If CA_Header = "7F218201ED5F4E81ED" Then
-                    nchar = Sub_CA(2) - &H80
-
                     Dim baModulus(191) As Byte
                     Dim baExponent(3) As Byte
                     Dim subChr(7) As Byte
