@@ -319,11 +319,10 @@ Public Class BarcodeConvert
                         Return False
                     End If
                 Case 2
-                    ' The byte 33 is 0x21, the same tag that modus 3 writes as &H21. The
-                    ' certificate body is 200 bytes from TagBeg+4. After two more bytes comes
-                    ' the 8-character CAR. It must match a CHR key loaded by
+                    ' The certificate body is 200 bytes from TagBeg+4. After two more bytes
+                    ' comes the 8-character CAR. It must match a CHR key loaded by
                     ' Read_Certificates, otherwise the result is KeyNotFound.
-                    If TagCA(0) = &H7F And TagCA(1) = 33 Then
+                    If TagCA(0) = &H7F And TagCA(1) = &H21 Then
                         sTicket = Barcode.Substring(TagBeg + 4, 200)
                         baTextDaten = Encoding.Default.GetBytes(sTicket)
 
@@ -893,7 +892,7 @@ Public Class BarcodeConvert
                     Dim baModulus(191) As Byte
                     Dim baExponent(3) As Byte
                     Dim subChr(7) As Byte
-                    Array.Copy(Sub_CA, 50, baModulus, 0, 192)
+                    Array.Copy(Sub_CA, 50, baModulus, 0, baModulus.Length)
                     Array.Copy(Sub_CA, 50 + baModulus.Length, baExponent, 0, 4)
                     Array.Copy(Sub_CA, 22, subChr, 0, subChr.Length)
 
