@@ -9,7 +9,7 @@ Public Class frmScannerCapt
 
     Private Const WM_USER As Int16 = &H400
 
-    Private Const WM_CAP_START As Int16 = &H400
+    Private Const WM_CAP_START As Int16 = WM_USER
     Private Const WM_CAP_EDIT_COPY As Int16 = &H41E
     ''' <summary>
     ''' Capture messages are offsets from WM_CAP_START, e.g. connect is &amp;H400 + 10 = &amp;H40A.
@@ -108,7 +108,6 @@ Public Class frmScannerCapt
         ' Without a camera the clipboard holds no image, and nothing is captured.
         If bit Is Nothing Then Exit Sub
 
-        Dim transparent As Color = Color.FromArgb(0)
         Dim clean As New System.Drawing.Bitmap(bit.Width, bit.Height)
         Dim height As Long = bit.Height
         Dim width As Long = bit.Width
