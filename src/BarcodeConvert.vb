@@ -509,7 +509,7 @@ Public Class BarcodeConvert
                         EFS.efsMitnahme2.MitnahmeTyp = sdTag85("efsMitnahme2.Mitnahmetyp").ToString
                         EFS.efsMitnahme2.MitnahmeAnzahl = sdTag85("efsMitnahme2.Mitnahmeanzahl").ToString
                         EFS.efsVerkehrsmittelKategorieCode = sdTag85("efsVerkehrsmittelKategorie.code").ToString
-                        EFS.efsServiceKlaseCode = CInt(sdTag85("efsServiceKlasse.code").ToString)
+                        EFS.efsServiceKlaseCode = sdTag85("efsServiceKlasse.code").ToString
                         EFS.efsPreis = sdTag85("efsPreisLang").ToString
                         EFS.efsMehrwertsteuer = sdTag85("efsMehrwertsteuer").ToString
                     End If
@@ -660,7 +660,7 @@ Public Class BarcodeConvert
             Pointer += 1
             EFS.SamSequNr = setBase(String2Hex(TextString.Substring(Pointer, 4)), "dec", "hex")                      'SamTeilNehmer Sequenz #
             Pointer += 4
-            EFS.SamID = CInt(setBase(String2Hex(TextString.Substring(Pointer, 3)), "dec", "hex"))                    'SamTeilNehmer ID
+            EFS.SamID = setBase(String2Hex(TextString.Substring(Pointer, 3)), "dec", "hex")                          'SamTeilNehmer ID
             Pointer += 3
 
             ' This finds the first "V" at or after Pointer. If there is none, Pointer ends at

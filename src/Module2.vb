@@ -252,7 +252,7 @@ ErrorHandler:
         ' Each hex digit expands to exactly four bits, so the Mid offsets below line up with the
         ' field widths used by Datum2Compact.
         Dim Daten As String = setBase(Str, "bin", "hex")
-        Dim Jahr As Int64 = CInt(setBase(Mid(Daten, 1, 7), "dec", "bin"))
+        Dim Jahr As Int64 = setBase(Mid(Daten, 1, 7), "dec", "bin")
         Jahr += 1990
         Dim Monat As Integer = setBase(Mid(Daten, 8, 4), "dec", "bin")
         Dim Tag As Integer = setBase(Mid(Daten, 12, 5), "dec", "bin")
