@@ -192,8 +192,7 @@ Public Class frmSettings
             End If
             ' Maske2Xml returns "" on success and the exception text otherwise. The file is
             ' written only in the success case.
-            Dim ErrMsg = ""
-            ErrMsg = Maske2Xml()
+            Dim ErrMsg = Maske2Xml()
             If ErrMsg.Length() = 0 Then
                 'Dokument speichern
                 xmlDoc.Save(xmlDatei)
@@ -332,8 +331,6 @@ Public Class frmSettings
     '    Maske in die Xml-Datei übertragen
     '----------------------------------------------
     Private Function Maske2Xml() As String
-        'Fehlerstring
-        Dim ErrMsg = ""
         'Wurzelknoten
         Dim Node = "/SETTINGS"
         Try
@@ -373,8 +370,7 @@ Public Class frmSettings
             ' The empty string tells btnSave_Click that every element was written.
             Maske2Xml = ""
         Catch ex As Exception
-            ErrMsg = ex.Message
-            Maske2Xml = ErrMsg
+            Maske2Xml = ex.Message
         End Try
     End Function
 
