@@ -1,4 +1,4 @@
-''' <summary>The main job: a scan file checked through the main window.</summary>
+''' <summary>A scan file checked through the main window.</summary>
 Public Class PruefTests
 
     <Fact>
